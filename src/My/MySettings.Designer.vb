@@ -43,4 +43,14 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.GeneracionPFX.My.MySettings
+            Get
+                Return Global.GeneracionPFX.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
