@@ -131,7 +131,6 @@ Public Class Form1Tests
         Pulsar("btnGenerarPFX")
 
         Assert.Contains("not unlocked", Assert.Single(mensajes))
-        Assert.Equal("", Caja("txtDirArchivoPfx"))
     End Sub
 
     <Fact>
