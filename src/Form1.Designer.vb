@@ -286,7 +286,7 @@ Partial Class Form1
         '
         Me.Label5.AutoSize = True
         Me.Label5.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.Location = New System.Drawing.Point(2, 227)
+        Me.Label5.Location = New System.Drawing.Point(2, 173)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(42, 14)
         Me.Label5.TabIndex = 361

@@ -21,7 +21,10 @@ Public Class Form1
         Try
             Dim clscer As New Chilkat.Cert
             Dim sPathCSD As String = txtDirCertificado.Text
-            clscer.LoadFromFile(sPathCSD)
+            If clscer.LoadFromFile(sPathCSD) = False Then
+                MsgBox(clscer.LastErrorText)
+                Exit Sub
+            End If
             ' Clearing the path box makes the file check in btnGenerarPFX_Click stop generation
             ' for an expired certificate.
             If clscer.Expired = True Then
@@ -189,38 +192,42 @@ Public Class Form1
                     sw.Close()
 
                     Dim p As New Process
-                    p.StartInfo.FileName = Application.StartupPath & "\CertificadoPFX.bat"
-                    p.StartInfo.UseShellExecute = False
-                    ' Setting EnvironmentVariables requires UseShellExecute to be False. The batch
-                    ' reads the password from PFX_PASS, so it never appears in the batch file
-                    ' text.
-                    p.StartInfo.EnvironmentVariables("PFX_PASS") = txtContraseñaLlavePrivada.Text
-                    p.Start()
-                    ' The process is not awaited. Success is judged only by whether the .pfx
-                    ' exists after 4000 ms.
-                    Threading.Thread.Sleep(4000)
-                    If File.Exists(.FileName) = True Then
+                    Try
+                        p.StartInfo.FileName = Application.StartupPath & "\CertificadoPFX.bat"
+                        p.StartInfo.UseShellExecute = False
+                        ' Setting EnvironmentVariables requires UseShellExecute to be False. The batch
+                        ' reads the password from PFX_PASS, so it never appears in the batch file
+                        ' text.
+                        p.StartInfo.EnvironmentVariables("PFX_PASS") = txtContraseñaLlavePrivada.Text
+                        p.Start()
+                        ' The batch is awaited. Success needs its exit code, that of the pkcs12 step,
+                        ' to be 0, so that an older .pfx of the same name is not taken for the new one.
+                        p.WaitForExit()
+                        If p.ExitCode = 0 AndAlso File.Exists(.FileName) = True Then
 
-                        txtDirArchivoPfx.Text = .FileName
-                        MessageBox.Show("Archivo generado exitosamente!")
-                    ElseIf File.Exists(.FileName) = False Then
-                        txtDirArchivoPfx.Clear()
-                        MessageBox.Show("Se encontro un problema al generar el Certificado pfx!")
-                    End If
+                            txtDirArchivoPfx.Text = .FileName
+                            MessageBox.Show("Archivo generado exitosamente!")
+                        Else
+                            txtDirArchivoPfx.Clear()
+                            MessageBox.Show("Se encontro un problema al generar el Certificado pfx!")
+                        End If
+                    Finally
+                        p.Dispose()
 
-                    ' The temporary PEM files, one of which holds the decrypted key, and the batch
-                    ' file are deleted whether or not the .pfx was produced.
-                    If File.Exists(Application.StartupPath & "\" & NombreCert & ".pem") = True Then
-                        File.Delete(Application.StartupPath & "\" & NombreCert & ".pem")
-                    End If
+                        ' The temporary PEM files, one of which holds the decrypted key, and the batch
+                        ' file are deleted whether or not the .pfx was produced, and after an error too.
+                        If File.Exists(Application.StartupPath & "\" & NombreCert & ".pem") = True Then
+                            File.Delete(Application.StartupPath & "\" & NombreCert & ".pem")
+                        End If
 
-                    If File.Exists(Application.StartupPath & "\" & NombreLlave & ".pem") = True Then
-                        File.Delete(Application.StartupPath & "\" & NombreLlave & ".pem")
-                    End If
+                        If File.Exists(Application.StartupPath & "\" & NombreLlave & ".pem") = True Then
+                            File.Delete(Application.StartupPath & "\" & NombreLlave & ".pem")
+                        End If
 
-                    If File.Exists(Application.StartupPath & "\CertificadoPFX.bat") = True Then
-                        File.Delete(Application.StartupPath & "\CertificadoPFX.bat")
-                    End If
+                        If File.Exists(Application.StartupPath & "\CertificadoPFX.bat") = True Then
+                            File.Delete(Application.StartupPath & "\CertificadoPFX.bat")
+                        End If
+                    End Try
 
                 End If
                 .Dispose()

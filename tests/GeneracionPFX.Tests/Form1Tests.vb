@@ -112,7 +112,7 @@ Public Class Form1Tests
                    Sub(nombre) Assert.Equal("", Caja(nombre)))
 
         Pulsar("btnSeleccionarCertificado", Dato("csd.key"))
-        Assert.Contains("No certificate is loaded", mensajes(1))
+        Assert.StartsWith("LoadFromFile: ", mensajes(1))
     End Sub
 
     <Fact>
