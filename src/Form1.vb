@@ -20,8 +20,7 @@ Public Class Form1
     Sub ObtenerDatosCer()
         Try
             Dim clscer As New Chilkat.Cert
-            Dim sPathCSD As String = txtDirCertificado.Text
-            If clscer.LoadFromFile(sPathCSD) = False Then
+            If clscer.LoadFromFile(txtDirCertificado.Text) = False Then
                 MsgBox(clscer.LastErrorText)
                 Exit Sub
             End If
@@ -57,8 +56,7 @@ Public Class Form1
     ''' odd character is dropped, and an empty serial gives "".
     ''' </summary>
     Function FormatearSerieCert(Serie As String) As String
-        Dim RESULTADO As String = "", I As Integer = 0
-        I = 2
+        Dim RESULTADO As String = "", I As Integer = 2
         While I <= Len(Serie)
             RESULTADO = RESULTADO & Mid(Serie, I, 1)
             I = I + 2
@@ -130,8 +128,7 @@ Public Class Form1
         rsa.EncodingMode = "Base64"
 
         Dim cert As New Chilkat.Cert
-        Dim sCertPath As String = txtDirCertificado.Text
-        If cert.LoadFromFile(sCertPath) = False Then
+        If cert.LoadFromFile(txtDirCertificado.Text) = False Then
             MsgBox(cert.LastErrorText)
             Exit Sub
         End If
