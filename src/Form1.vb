@@ -100,16 +100,16 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim gkey As New Chilkat.PrivateKey
+        Dim privKey As New Chilkat.PrivateKey
 
         ' Any load failure, including a file that is not a PKCS#8 encrypted key, is reported as a
         ' wrong password.
-        If gkey.LoadPkcs8EncryptedFile(txtDirLlave.Text, txtContraseñaLlavePrivada.Text) = False Then
+        If privKey.LoadPkcs8EncryptedFile(txtDirLlave.Text, txtContraseñaLlavePrivada.Text) = False Then
             MsgBox("La contraseña de la Llave Privada es incorrecta!")
             Exit Sub
         End If
 
-        Dim CadenaKeyXml As String = gkey.GetXml
+        Dim CadenaKeyXml As String = privKey.GetXml
 
         Dim rsa As New Chilkat.Rsa()
 
@@ -135,10 +135,10 @@ Public Class Form1
 
         Dim pubKey As Chilkat.PublicKey = cert.ExportPublicKey
 
-        Dim rsa2 As New Chilkat.Rsa
+        Dim rsaPublica As New Chilkat.Rsa
 
-        If rsa2.ImportPublicKey(pubKey.GetXml) = False Then
-            MsgBox(rsa2.LastErrorText)
+        If rsaPublica.ImportPublicKey(pubKey.GetXml) = False Then
+            MsgBox(rsaPublica.LastErrorText)
             Exit Sub
         End If
 
@@ -180,12 +180,12 @@ Public Class Form1
                     ' The same PFX_PASS value decrypts the DER key here and protects the .pfx in
                     ' the next command, so the output password always equals the key password.
                     Dim ScpLlaveEncriptada As String = """" & Application.StartupPath & "\OpenSSL\openssl"" pkcs8 -inform DER -in """ & PathLlave & """ -passin env:PFX_PASS -out """ & Application.StartupPath & "\" & NombreLlave & ".pem"""
-                    Dim ScpGenerarPfix As String = """" & Application.StartupPath & "\OpenSSL\openssl"" pkcs12 -export -out """ & .FileName & """ -inkey """ & Application.StartupPath & "\" & NombreLlave & ".pem""" & " -in """ & Application.StartupPath & "\" & NombreCert & ".pem"" -passout env:PFX_PASS"
+                    Dim ScpGenerarPfx As String = """" & Application.StartupPath & "\OpenSSL\openssl"" pkcs12 -export -out """ & .FileName & """ -inkey """ & Application.StartupPath & "\" & NombreLlave & ".pem""" & " -in """ & Application.StartupPath & "\" & NombreCert & ".pem"" -passout env:PFX_PASS"
 
                     Dim sw As StreamWriter = New StreamWriter(Application.StartupPath & "\CertificadoPFX.bat")
                     sw.WriteLine(ScpCertificado)
                     sw.WriteLine(ScpLlaveEncriptada)
-                    sw.WriteLine(ScpGenerarPfix)
+                    sw.WriteLine(ScpGenerarPfx)
                     sw.Close()
 
                     Dim p As New Process
